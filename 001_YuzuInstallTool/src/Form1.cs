@@ -1313,13 +1313,13 @@ namespace Yuzu_Install_Tool
 			try
 			{
 				HtmlWeb htmlWeb = new HtmlWeb();
-				HtmlAgilityPack.HtmlDocument htmlDocument = htmlWeb.Load("https://pineappleea.github.io/");
+				HtmlAgilityPack.HtmlDocument htmlDocument = htmlWeb.Load(MySettingsProperty.Settings.VersionPage);
 				HtmlNode documentNode = htmlDocument.DocumentNode;
 				HtmlNodeCollection htmlNodeCollection = documentNode.SelectNodes("/html/body/div[2]/div/div[2]/a[1]");
 				IEnumerator<HtmlNode> enumerator = default(IEnumerator<HtmlNode>);
 				try
 				{
-					enumerator = htmlNodeCollection.GetEnumerator();
+					enumerator = ((IEnumerable<HtmlNode>)htmlNodeCollection).GetEnumerator();
 					while (enumerator.MoveNext())
 					{
 						HtmlNode current = enumerator.Current;

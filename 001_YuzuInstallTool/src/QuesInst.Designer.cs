@@ -144,7 +144,7 @@ namespace Yuzu_Install_Tool
                     MyProject.Forms.Insted.TextBox1.AppendText("解压 " + Application.StartupPath + @"\Bin\Data.7z" + Environment.NewLine + Environment.NewLine);
                     var RAR_Wx = new Process();
                     RAR_Wx.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
-                    RAR_Wx.StartInfo.Arguments = " x \"" + Application.StartupPath + @"\Bin\Data.7z" + "\"" + " \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\" + "\"";
+                    RAR_Wx.StartInfo.Arguments = " x \"" + Application.StartupPath + @"\Bin\Data.7z" + "\"" + " \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\\" + "\"";
                     RAR_Wx.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                     RAR_Wx.Start();
                     RAR_Wx.WaitForExit();
@@ -172,7 +172,7 @@ namespace Yuzu_Install_Tool
                     {
                         var withBlock = new Process();
                         withBlock.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
-                        withBlock.StartInfo.Arguments = "x \"" + FileXx + "\" \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\nand\system\Contents\registered\";
+                        withBlock.StartInfo.Arguments = "x \"" + FileXx + "\" \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\nand\system\Contents\registered\\""";
                         withBlock.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                         withBlock.Start();
                         withBlock.WaitForExit();

@@ -139,7 +139,7 @@ namespace Yuzu_Install_Tool
             try
             {
                 HtmlWeb web = new HtmlWeb();
-                var doc = web.Load(@"https://pineappleea.github.io/");
+                var doc = web.Load(MySettingsProperty.Settings.VersionPage);
                 var htmlNode = doc.DocumentNode;
                 var node = htmlNode.SelectNodes(@"/html/body/div[2]/div/div[2]/a[1]");
                 foreach (var no in node)

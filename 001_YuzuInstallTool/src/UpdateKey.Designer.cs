@@ -234,7 +234,7 @@ namespace Yuzu_Install_Tool
                 File.Delete(text);
             var process = new Process();
             process.StartInfo.FileName = Application.StartupPath + "\\Bin\\WinRAR.exe";
-            process.StartInfo.Arguments = " x \"" + Application.StartupPath + "\\Bin\\Data.7z\" \"" + MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\\"";
+            process.StartInfo.Arguments = " x \"" + Application.StartupPath + "\\Bin\\Data.7z\" \"" + MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\\\\"";
             process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
             process.Start();
             process.WaitForExit();
@@ -260,7 +260,7 @@ namespace Yuzu_Install_Tool
 
                 var process = new Process();
                 process.StartInfo.FileName = Application.StartupPath + "\\Bin\\WinRAR.exe";
-                process.StartInfo.Arguments = "x \"" + openFileDialog.FileName + "\" \"" + MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\nand\\system\\Contents\\registered\\";
+                process.StartInfo.Arguments = "x \"" + openFileDialog.FileName + "\" \"" + MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\nand\\system\\Contents\\registered\\\\\"";
                 process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                 process.Start();
                 process.WaitForExit();

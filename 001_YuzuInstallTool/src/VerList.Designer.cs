@@ -158,7 +158,7 @@ namespace Yuzu_Install_Tool
             {
                 HtmlWeb htmlWeb = new HtmlWeb();
                 {
-                    HtmlDocument htmlDocument = htmlWeb.Load("https://pineappleea.github.io/");
+                    HtmlAgilityPack.HtmlDocument htmlDocument = htmlWeb.Load(MySettingsProperty.Settings.VersionPage);
                     HtmlNode documentNode = htmlDocument.DocumentNode;
                     HtmlNodeCollection htmlNodeCollection = documentNode.SelectNodes("/html/body/div[2]/div/div[2]");
                     foreach (HtmlNode htmlNode in htmlNodeCollection)

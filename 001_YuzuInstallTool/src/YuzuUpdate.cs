@@ -350,7 +350,7 @@ namespace Yuzu_Install_Tool
 			// WinRAR's "x" command extracts with full paths. Both paths are quoted to allow spaces
 			// in them. The exit code is never checked, so a failed extraction still moves on to
 			// the registry update.
-			process.StartInfo.Arguments = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(" x \"", objectValue2), "\" \""), text), "\\"), "\""));
+			process.StartInfo.Arguments = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(" x \"", objectValue2), "\" \""), text), "\\\\"), "\""));
 			process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
 			process.Start();
 			process.WaitForExit();

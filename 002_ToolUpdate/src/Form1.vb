@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.Net
 Imports System.Threading
 Public Class Form1
-    Dim VerLink = "https://updates.example/ToolsUpdate/ver.txt"
-    Dim ToolLink = "https://updates.example/ToolsUpdate/ToolUpdate.zip"
+    Dim VerLink = My.Settings.UpdateFolder & "ver.txt"
+    Dim ToolLink = My.Settings.UpdateFolder & "ToolUpdate.zip"
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = ""
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
@@ -32,7 +32,7 @@ Public Class Form1
         Label1.Text = Tver
         Label2.Text = result
         If result <> Tver Then
-            My.Computer.Network.DownloadFile("https://updates.example/ToolsUpdate/toolchangelog.txt", Application.StartupPath & "\toolchangelog.txt")
+            My.Computer.Network.DownloadFile(My.Settings.UpdateFolder & "toolchangelog.txt", Application.StartupPath & "\toolchangelog.txt")
             Dim TCL As String
             TCL = File.ReadAllText(Application.StartupPath & "\toolchangelog.txt")
             TCL = TCL.Replace("(crlf)", vbNewLine)
@@ -67,7 +67,7 @@ Public Class Form1
         File.Copy(Application.StartupPath & "\Bin\WinRAR.exe", Application.StartupPath & "\WinRAR.exe")
         Dim WFES As New Process
         WFES.StartInfo.FileName = Application.StartupPath & "\WinRAR.exe"
-        WFES.StartInfo.Arguments = "x """ & Application.StartupPath & "\ToolUpdate.zip"" """ & Application.StartupPath & "\ToolUpdate\"
+        WFES.StartInfo.Arguments = "x """ & Application.StartupPath & "\ToolUpdate.zip"" """ & Application.StartupPath & "\ToolUpdate\\"""
         WFES.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         WFES.Start()
         WFES.WaitForExit()

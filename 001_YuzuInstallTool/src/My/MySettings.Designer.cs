@@ -45,6 +45,20 @@ namespace Yuzu_Install_Tool.My
 #pragma warning restore CA1000
 #pragma warning restore CA2211
 
+        /// <summary>
+        /// The version page that Form1, VerList and ReleaseManage read.
+        /// </summary>
+        [ApplicationScopedSetting]
+        [DebuggerNonUserCode]
+        [DefaultSettingValue("https://pineappleea.github.io/")]
+        public string VersionPage
+        {
+            get
+            {
+                return Conversions.ToString(this["VersionPage"]);
+            }
+        }
+
         [DebuggerNonUserCode]
         [EditorBrowsable(EditorBrowsableState.Advanced)]
         private static void AutoSaveSettings(object sender, EventArgs e)
@@ -54,5 +68,18 @@ namespace Yuzu_Install_Tool.My
                 MySettingsProperty.Settings.Save();
             }
         }
+    }
+
+    /// <summary>
+    /// My.Settings.
+    /// </summary>
+    [StandardModule]
+    [Microsoft.VisualBasic.HideModuleName]
+    [DebuggerNonUserCode]
+    [CompilerGenerated]
+    internal static class MySettingsProperty
+    {
+        [System.ComponentModel.Design.HelpKeyword("My.Settings")]
+        internal static MySettings Settings => MySettings.Default;
     }
 }
