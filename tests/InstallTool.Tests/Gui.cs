@@ -41,8 +41,12 @@ namespace InstallTool.Tests
             foreach (var form in Application.OpenForms.Cast<Form>().ToArray())
                 form.Dispose();
             Application.DoEvents();
-            foreach (var process in started.Concat(Process.GetProcessesByName("Yuzu Tool")).Concat(Process.GetProcessesByName("yuzu")))
+            // Mono names other Mono processes mono-sgen, so the programs' own starts are found by
+            // their command lines.
+            foreach (var process in started)
                 try { process.Kill(); } catch (Exception) { }
+            foreach (var program in new[] { "yuzu.exe", "Yuzu Tool.exe", "ToolUpdate.exe" })
+                Process.Start(new ProcessStartInfo("pkill", "-f \"" + program + "\"") { UseShellExecute = false }).WaitForExit();
             Directory.Delete(Work, true);
         }
 
@@ -56,25 +60,26 @@ namespace InstallTool.Tests
             timer = new System.Windows.Forms.Timer { Interval = 50 };
             timer.Tick += (sender, e) =>
             {
-                foreach (var form in Application.OpenForms.Cast<Form>().ToArray())
-                    if (answers.Count > 0 && form.Modal && form.Visible && answered.Add(form))
-                    {
-                        // Answered from the message loop, not from this tick, so that a modal
-                        // window opened by the answer gets its own tick.
-                        var answer = answers.Dequeue();
-                        form.BeginInvoke(new Action(() => answer(form)));
-                    }
+                // The newest window first: a window that opens while another loads is the one
+                // that waits. It is answered from the message loop, not from this tick, so that a
+                // modal window opened by the answer gets its own tick.
+                var form = Application.OpenForms.Cast<Form>().Reverse().FirstOrDefault(open => open.Modal && open.Visible && !answered.Contains(open));
+                if (answers.Count == 0 || form == null)
+                    return;
+                answered.Add(form);
+                var answer = answers.Dequeue();
+                form.BeginInvoke(new Action(() => answer(form)));
             };
             timer.Start();
         }
 
         /// <summary>Closes the next modal window with result and notes what it says: a MsgS's
-        /// text, or a message box's title.</summary>
+        /// text, else the window's title, else its name.</summary>
         protected void Reply(List<string> said, DialogResult result = DialogResult.OK)
         {
             Answer(form =>
             {
-                said.Add(form is MsgS msgS ? msgS.Label1.Text : form.Text);
+                said.Add(form is MsgS msgS ? msgS.Label1.Text : form.Text.Length > 0 ? form.Text : form.Name);
                 form.DialogResult = result;
             });
         }
@@ -119,13 +124,23 @@ namespace InstallTool.Tests
             return process;
         }
 
-        /// <summary>Clicks the control whose text is text in a program's window. Mono gives each
-        /// control an X window named by its text, in WM_NAME as UTF-8 bytes read as Latin-1.</summary>
-        protected static void Click(string text)
+        /// <summary>Clicks the control whose text is text in a program's window, at x, y in it.
+        /// Mono gives each control an X window named by its text, in WM_NAME as UTF-8 bytes read
+        /// as Latin-1.</summary>
+        protected static void Click(string text, int x = 5, int y = 5)
         {
-            var name = Encoding.GetEncoding(28591).GetString(Encoding.UTF8.GetBytes(Regex.Replace(text, @"[][(){}.*+?|^$\\]", @"\$0")));
-            var window = Run("timeout", "30 xdotool search --sync --onlyvisible --name \"^" + name + "$\"").Split('\n')[0];
-            Run("xdotool", "mousemove --window " + window + " 5 5 click 1");
+            // Handed over in the environment, which Mono passes on as it is: its argument parser
+            // takes U+00A0 for a space.
+            Environment.SetEnvironmentVariable("WINDOW_NAME", "^" + Encoding.GetEncoding(28591).GetString(Encoding.UTF8.GetBytes(Regex.Replace(text, @"[][(){}.*+?|^$\\]", @"\$0"))) + "$");
+            var window = Run("sh", "-c 'timeout 30 xdotool search --sync --onlyvisible --name \"$WINDOW_NAME\"'").Split('\n')[0];
+            Run("xdotool", "mousemove --window " + window + " " + x + " " + y + " click 1");
+        }
+
+        /// <summary>Types text and Return into the program's focused window.</summary>
+        protected static void Type(string text)
+        {
+            Run("xdotool", "type --delay 20 \"" + text + "\"");
+            Run("xdotool", "key Return");
         }
 
         /// <summary>Serves folder over HTTP on 127.0.0.1:port until the test ends.</summary>
@@ -159,14 +174,28 @@ namespace InstallTool.Tests
             return package;
         }
 
-        protected static string Run(string program, string arguments, string folder = null)
+        /// <summary>Where Installed puts a build.</summary>
+        protected string Folder(string version) => Path.Combine(Work, version, "yuzu-windows-msvc-early-access");
+
+        /// <summary>Unpacks a package of version as an install does, with a key file in user\keys,
+        /// and registers it.</summary>
+        protected void Installed(string version)
+        {
+            Run("7z", "x -y -o\"" + Path.Combine(Work, version) + "\" \"" + Package(Work, version) + "\"");
+            Directory.CreateDirectory(Path.Combine(Folder(version), "user", "keys"));
+            File.WriteAllText(Path.Combine(Folder(version), "user", "keys", "old.keys"), "old");
+            using (var key = Registry.CurrentUser.CreateSubKey(@"SOFTWARE\YuzuTool\" + version))
+                key.SetValue("InstallFolder", Folder(version));
+        }
+
+        protected static string Run(string program, string arguments, string folder = null, bool check = true)
         {
             var start = new ProcessStartInfo(program, arguments) { UseShellExecute = false, RedirectStandardOutput = true, WorkingDirectory = folder ?? "" };
             using (var process = Process.Start(start))
             {
                 var output = process.StandardOutput.ReadToEnd();
                 process.WaitForExit();
-                Assert.True(process.ExitCode == 0, program + " " + arguments + " failed: " + output);
+                Assert.True(process.ExitCode == 0 || !check, program + " " + arguments + " failed: " + output);
                 return output;
             }
         }
