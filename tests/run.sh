@@ -6,4 +6,4 @@ cd "$(dirname "$0")/.."
 dotnet build YuzuTool.slnx
 export MONO_IOMAP=all HOME="$(mktemp -d)"
 cd tests/bin
-xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe InstallTool.Tests.dll "$@" -parallel none -noshadow
+xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe InstallTool.Tests.dll ToolUpdate.Tests.dll "$@" -parallel none -noappdomain
