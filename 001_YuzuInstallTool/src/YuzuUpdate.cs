@@ -338,7 +338,8 @@ namespace Yuzu_Install_Tool
 			}
 			// The archive is extracted into the parent of the install folder, so it is expected to
 			// contain the install folder itself. A trailing backslash is stripped so the path ends
-			// in exactly one backslash when it is passed on.
+			// in exactly one backslash when it is passed on; it is written doubled before the
+			// closing quote, which a single backslash would escape.
 			string text = MyProject.Computer.FileSystem.GetParentPath(Conversions.ToString(objectValue));
 			if (Operators.CompareString(Strings.Right(text, 1), "\\", false) == 0)
 			{
