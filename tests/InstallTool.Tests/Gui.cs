@@ -46,7 +46,7 @@ namespace InstallTool.Tests
             foreach (var process in started)
                 try { process.Kill(); } catch (Exception) { }
             foreach (var program in new[] { "yuzu.exe", "Yuzu Tool.exe", "ToolUpdate.exe" })
-                Process.Start(new ProcessStartInfo("pkill", "-f \"" + program + "\"") { UseShellExecute = false }).WaitForExit();
+                Run("pkill", "-f \"" + program + "\"", check: false);
             Directory.Delete(Work, true);
         }
 
