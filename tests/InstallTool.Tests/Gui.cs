@@ -117,9 +117,9 @@ namespace InstallTool.Tests
         }
 
         /// <summary>Starts a program of the install folder as a process.</summary>
-        protected Process Start(string exe, string folder = null)
+        protected Process Start(string exe)
         {
-            var process = Process.Start(new ProcessStartInfo("mono", "\"" + Path.Combine(folder ?? AppDomain.CurrentDomain.BaseDirectory, exe) + "\"") { UseShellExecute = false });
+            var process = Process.Start(new ProcessStartInfo("mono", "\"" + Path.Combine(AppDomain.CurrentDomain.BaseDirectory, exe) + "\"") { UseShellExecute = false });
             started.Add(process);
             return process;
         }
@@ -143,13 +143,15 @@ namespace InstallTool.Tests
             Run("xdotool", "key Return");
         }
 
-        /// <summary>Serves folder over HTTP on 127.0.0.1:port until the test ends.</summary>
-        protected void Serve(string folder, int port = 8765)
+        /// <summary>Serves the stand-in version page (stubs/version-page, copied to tests/bin) on
+        /// 127.0.0.1:8765 until the test ends.</summary>
+        protected void ServePage()
         {
-            started.Add(Process.Start(new ProcessStartInfo("python3", "-m http.server " + port + " --bind 127.0.0.1 --directory \"" + folder + "\"") { UseShellExecute = false, RedirectStandardError = true }));
+            var folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version-page");
+            started.Add(Process.Start(new ProcessStartInfo("python3", "-m http.server 8765 --bind 127.0.0.1 --directory \"" + folder + "\"") { UseShellExecute = false, RedirectStandardError = true }));
             WaitFor(() =>
             {
-                try { new TcpClient("127.0.0.1", port).Close(); return true; }
+                try { new TcpClient("127.0.0.1", 8765).Close(); return true; }
                 catch (SocketException) { return false; }
             });
         }
@@ -200,11 +202,11 @@ namespace InstallTool.Tests
             }
         }
 
-        protected static void WaitFor(Func<bool> condition, int seconds = 30)
+        protected static void WaitFor(Func<bool> condition)
         {
             for (var waited = 0; !condition(); waited += 100)
             {
-                Assert.True(waited < seconds * 1000, "timed out");
+                Assert.True(waited < 30000, "timed out");
                 Application.DoEvents();
                 Thread.Sleep(100);
             }

@@ -25,8 +25,6 @@ namespace InstallTool.Tests
             MySettingsProperty.Settings["VersionPage"] = "http://127.0.0.1:8765/";
         }
 
-        private void ServePage() => Serve(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version-page"));
-
         private ReleaseManage Manage()
         {
             form1.Show();
