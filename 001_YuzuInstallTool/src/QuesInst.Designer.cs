@@ -124,7 +124,7 @@ namespace Yuzu_Install_Tool
             {
                 if (!Directory.Exists($"{MyProject.Forms.Form1.Label13.Text}\\yuzu-windows-msvc-early-access"))
                 {
-                    Hide();
+                    Close();
                     MyProject.Forms.Form1.Hide();
                     MyProject.Forms.Insted.Show();
                     MyProject.Forms.Insted.TextBox1.AppendText("开始安装..." + System.Environment.NewLine);

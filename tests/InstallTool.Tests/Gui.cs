@@ -41,11 +41,13 @@ namespace InstallTool.Tests
             foreach (var form in Application.OpenForms.Cast<Form>().ToArray())
                 form.Dispose();
             Application.DoEvents();
-            // Mono names other Mono processes mono-sgen, so the programs' own starts are found by
-            // their command lines.
+            // Mono names other Mono processes mono-sgen, so the programs that the tested code
+            // started are found by their command lines: the builds in Work and the tool and the
+            // updater in tests/bin.
             foreach (var process in started)
                 try { process.Kill(); } catch (Exception) { }
-            foreach (var program in new[] { "yuzu.exe", "Yuzu Tool.exe", "ToolUpdate.exe" })
+            var bin = AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/');
+            foreach (var program in new[] { Work, bin + "[/\\\\]Yuzu Tool.exe", bin + "[/\\\\]ToolUpdate.exe" })
                 Run("pkill", "-f \"" + program + "\"", check: false);
             Directory.Delete(Work, true);
         }
@@ -132,7 +134,8 @@ namespace InstallTool.Tests
             // Handed over in the environment, which Mono passes on as it is: its argument parser
             // takes U+00A0 for a space.
             Environment.SetEnvironmentVariable("WINDOW_NAME", "^" + Encoding.GetEncoding(28591).GetString(Encoding.UTF8.GetBytes(Regex.Replace(text, @"[][(){}.*+?|^$\\]", @"\$0"))) + "$");
-            var window = Run("sh", "-c 'timeout 30 xdotool search --sync --onlyvisible --name \"$WINDOW_NAME\"'").Split('\n')[0];
+            // Searched again while xdotool fails: a window closed during a search fails it (BadWindow).
+            var window = Run("sh", "-c 'for i in $(seq 300); do xdotool search --onlyvisible --name \"$WINDOW_NAME\" 2>/dev/null && exit; sleep 0.1; done; exit 1'").Split('\n')[0];
             Run("xdotool", "mousemove --window " + window + " " + x + " " + y + " click 1");
         }
 

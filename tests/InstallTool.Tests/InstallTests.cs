@@ -41,13 +41,21 @@ namespace InstallTool.Tests
             form1.Button10.PerformClick();
         }
 
-        /// <summary>Installs from QuesInst ("心已"); a refusal is noted, then QuesInst is closed.</summary>
+        /// <summary>Installs from QuesInst ("心已"), which closes itself; a refusal is noted, then
+        /// "不" clicked. A QuesInst that 心已 only hid, leaving the main window disabled, is noted
+        /// and closed.</summary>
         private void Confirm()
         {
             Answer(form =>
             {
                 ((QuesInst)form).Button1.PerformClick();
-                form.Close();
+                if (form.Visible)
+                    ((QuesInst)form).Button2.PerformClick();
+                else if (!form1.Enabled)
+                {
+                    said.Add("the main window is left disabled");
+                    form.Close();
+                }
             });
             Reply(said);
             form1.Button11.PerformClick();
@@ -73,7 +81,9 @@ namespace InstallTool.Tests
             Assert.Contains("TargetPath=" + folder + @"\yuzu-windows-msvc-early-access\yuzu.exe", File.ReadAllText(Path.Combine(Home, "Desktop", "Yuzu.lnk")));
             Assert.Equal(folder + @"\yuzu-windows-msvc-early-access", Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool\3012").GetValue("InstallFolder"));
             Assert.Equal(4, form1.TabControl1.SelectedIndex);
-            Assert.True(form1.Visible);
+            Assert.True(form1.Visible && form1.Enabled);
+            form1.Button14.PerformClick();
+            Assert.Equal(0, form1.TabControl1.SelectedIndex);
         }
 
         [Fact]
