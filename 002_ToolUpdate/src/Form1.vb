@@ -125,6 +125,7 @@ Public Class Form1
         Do Until Comp = 1
             Thread.Sleep(50)
             Application.DoEvents()
+            If Comp = 1 Then Exit Do
 
             Dim F As New System.IO.FileInfo(Application.StartupPath & "\ToolUpdate.zip")
             ProgressBar1.Value = Math.Round(F.Length / FileSize * 100)

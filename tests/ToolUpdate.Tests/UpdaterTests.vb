@@ -1,8 +1,7 @@
 ''' <summary>
 ''' The updater's jobs, each with ToolUpdate.exe started as a process in a copy of the install
-''' folder whose ToolUpdate.exe.config points at an update folder served on 127.0.0.1:8766. The
-''' server sends files in slow chunks, so that the download's progress can be seen. Message boxes
-''' are answered with xdotool, which finds Mono's windows by their text.
+''' folder whose ToolUpdate.exe.config points at an update folder served on 127.0.0.1:8766.
+''' Message boxes are answered with xdotool, which finds Mono's windows by their text.
 ''' </summary>
 Public Class UpdaterTests
     Implements IDisposable
@@ -12,19 +11,12 @@ Public Class UpdaterTests
     Private ReadOnly Updates As String = Path.Combine(Work, "updates", "ToolsUpdate")
     Private ReadOnly Children As New List(Of Process)
 
-    Private Const SlowServer As String = "import functools, http.server, sys, time" & vbLf &
-        "class Slow(http.server.SimpleHTTPRequestHandler):" & vbLf &
-        "    def copyfile(self, source, target):" & vbLf &
-        "        for chunk in iter(lambda: source.read(8192), b''):" & vbLf &
-        "            target.write(chunk); target.flush(); time.sleep(0.05)" & vbLf &
-        "http.server.ThreadingHTTPServer(('127.0.0.1', 8766), functools.partial(Slow, directory=sys.argv[1])).serve_forever()"
-
     Public Sub New()
         CopyInstall(Folder)
         Directory.CreateDirectory(Updates)
         Dim config = Path.Combine(Folder, "ToolUpdate.exe.config")
         File.WriteAllText(config, File.ReadAllText(config).Replace("https://updates.example/ToolsUpdate/", "http://127.0.0.1:8766/ToolsUpdate/"))
-        Dim server = New ProcessStartInfo("python3", "-c """ & SlowServer & """ """ & Path.GetDirectoryName(Updates) & """") With {.UseShellExecute = False}
+        Dim server = New ProcessStartInfo("python3", "-m http.server 8766 --bind 127.0.0.1 --directory """ & Path.GetDirectoryName(Updates) & """") With {.UseShellExecute = False}
         Children.Add(Process.Start(server))
         WaitFor(Function()
                     Try
@@ -56,8 +48,8 @@ Public Class UpdaterTests
         Next
     End Sub
 
-    Private Function Start(program As String) As Process
-        Dim child = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, program) & """") With {.UseShellExecute = False})
+    Private Function Start(program As String, Optional errors As Boolean = False) As Process
+        Dim child = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, program) & """") With {.UseShellExecute = False, .RedirectStandardError = errors})
         Children.Add(child)
         Return child
     End Function
@@ -66,7 +58,8 @@ Public Class UpdaterTests
     ''' bytes read as Latin-1) and clicks it.</summary>
     Private Shared Sub Click(text As String)
         Environment.SetEnvironmentVariable("WINDOW_NAME", "^" & Encoding.GetEncoding(28591).GetString(Encoding.UTF8.GetBytes(text)) & "$")
-        Dim window = Run("sh", "-c 'timeout 30 xdotool search --sync --onlyvisible --name ""$WINDOW_NAME""'").Split(ChrW(10))(0)
+        ' Searched again while xdotool fails: a window closed during a search fails it (BadWindow).
+        Dim window = Run("sh", "-c 'for i in $(seq 300); do xdotool search --onlyvisible --name ""$WINDOW_NAME"" 2>/dev/null && exit; sleep 0.1; done; exit 1'").Split(ChrW(10))(0)
         Run("xdotool", "mousemove --window " & window & " 5 5 click 1")
     End Sub
 
@@ -112,13 +105,17 @@ Public Class UpdaterTests
         Run("7z", "a -tzip -bd """ & Path.Combine(Updates, "ToolUpdate.zip") & """ Bin ""ChangeLog - 更新日志.md"" HtmlAgilityPack.dll ToolVer.txt ""Yuzu Tool.exe"" ToolUpdate.exe", newVersion)
         File.WriteAllText(Path.Combine(Updates, "toolchangelog.txt"), "9.9(crlf)- new")
         Serve("9.9")
-        Dim updater = Start("ToolUpdate.exe")
+        Dim updater = Start("ToolUpdate.exe", errors:=True)
+        Dim errors = updater.StandardError.ReadToEndAsync()
         Click("需要更新")
         Dim progress = Process.Start(New ProcessStartInfo("sh", "-c 'timeout 60 sh -c ""until xdotool search --name \""^100 %$\"" >/dev/null; do sleep 0.02; done""'") With {.UseShellExecute = False})
         Children.Add(progress)
         Click("OK")
         Assert.True(updater.WaitForExit(60000))
         Assert.True(progress.WaitForExit(5000) AndAlso progress.ExitCode = 0, "the progress never read 100 %")
+        ' The run ends only where ThrDown hands UpdateMe.bat to the shell, which Mono can't run.
+        Assert.DoesNotContain("ThrProg", errors.Result)
+        Assert.Matches("at Microsoft\.VisualBasic\.Interaction\.Shell .*\n\s*at ToolUpdate\.Form1\.ThrDown \(\)", errors.Result)
 
         Assert.Equal("9.9", File.ReadAllText(Path.Combine(Folder, "ToolVer.txt")))
         Assert.Equal("# 9.9", File.ReadAllText(Path.Combine(Folder, "ChangeLog - 更新日志.md")))
