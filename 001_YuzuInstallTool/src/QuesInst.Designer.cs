@@ -138,7 +138,8 @@ namespace Yuzu_Install_Tool
                     startX.StartInfo.Arguments = " x \"" + FileX + "\" \"" + FileInsLocate + "\"";
                     startX.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                     startX.Start();
-                    startX.WaitForExit();
+                    if (!Unpacked(startX, FileX))
+                        return;
                     MyProject.Forms.Insted.TextBox1.AppendText("成功创建User文件夹" + System.Environment.NewLine);
                     Directory.CreateDirectory(FileInsLocate + @"\yuzu-windows-msvc-early-access\user");
                     MyProject.Forms.Insted.TextBox1.AppendText("解压 " + Application.StartupPath + @"\Bin\Data.7z" + Environment.NewLine + Environment.NewLine);
@@ -147,7 +148,8 @@ namespace Yuzu_Install_Tool
                     RAR_Wx.StartInfo.Arguments = " x \"" + Application.StartupPath + @"\Bin\Data.7z" + "\"" + " \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\\" + "\"";
                     RAR_Wx.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                     RAR_Wx.Start();
-                    RAR_Wx.WaitForExit();
+                    if (!Unpacked(RAR_Wx, Application.StartupPath + @"\Bin\Data.7z"))
+                        return;
                     MyProject.Forms.Insted.TextBox1.AppendText("初始化模拟器..." + Environment.NewLine);
                     Process yuzuX = new Process();
                     yuzuX.StartInfo.FileName = FileInsLocate + @"\yuzu-windows-msvc-early-access\yuzu.exe";
@@ -175,7 +177,8 @@ namespace Yuzu_Install_Tool
                         withBlock.StartInfo.Arguments = "x \"" + FileXx + "\" \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\nand\system\Contents\registered\\""";
                         withBlock.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                         withBlock.Start();
-                        withBlock.WaitForExit();
+                        if (!Unpacked(withBlock, FileXx))
+                            return;
 
                         if (MyProject.Forms.Form1.CheckBox1.Checked)
                         {
@@ -219,6 +222,20 @@ namespace Yuzu_Install_Tool
             {
                 Interaction.MsgBox("由于已有版本和程序包版本冲突，已中止操作", MsgBoxStyle.Critical, $"Version:{MyProject.Forms.Form1.Label7.Text}");
             }
+        }
+
+        // Waits for WinRAR. An archive that it could not unpack ends the install before the build
+        // is registered, and brings the main window back.
+        private bool Unpacked(Process process, string archive)
+        {
+            process.WaitForExit();
+            if (process.ExitCode == 0)
+                return true;
+            MyProject.Forms.Insted.Hide();
+            MyProject.Forms.Insted.TextBox1.Text = "";
+            MyProject.Forms.Form1.Show();
+            Interaction.MsgBox(archive, MsgBoxStyle.Critical, "解压失败，已中止安装");
+            return false;
         }
     }
 }

@@ -97,14 +97,15 @@ namespace Yuzu_Install_Tool
                 // suffix that Button2 may have appended, e.g. "3012  New" gives "3012".
                 var myItem = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
 
-                if (Interaction.MsgBox("卸载 Yuzu EA " + myItem + " ? 一并删除所有组件和user?\r\n\r\n(并非取消关联！！)此操作无法恢复", MsgBoxStyle.YesNo | MsgBoxStyle.Critical | MsgBoxStyle.Question, "卸载") == MsgBoxResult.Yes)
+                if (Interaction.MsgBox("卸载 Yuzu EA " + myItem + " ? 一并删除所有组件和user?\r\n\r\n(并非取消关联！！)此操作无法恢复", MsgBoxStyle.YesNo | MsgBoxStyle.Critical, "卸载") == MsgBoxResult.Yes)
                 {
                     var reg1 = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
                     var reg = reg1.OpenSubKey("YuzuTool", true);
-                    // The registry key is removed before the folder. If the folder delete throws,
-                    // the exception is swallowed and the lists are not refreshed.
+                    // The folder is removed before the registry key, so that a folder that can't be
+                    // deleted leaves the build registered; the error is shown below.
+                    if (System.IO.Directory.Exists(myFolder))
+                        System.IO.Directory.Delete(myFolder, true);
                     reg.DeleteSubKey(myItem);
-                    System.IO.Directory.Delete(myFolder, true);
                     ListBox1.Items.Clear();
                     ListBox2.Items.Clear();
                     var reg2 = reg1.OpenSubKey("YuzuTool", true);
@@ -116,6 +117,10 @@ namespace Yuzu_Install_Tool
                             ListBox2.Items.Add(reg2.OpenSubKey(ver).GetValue("InstallFolder"));
                     }
                 }
+            }
+            catch (Exception ex) when (ex is System.IO.IOException || ex is UnauthorizedAccessException)
+            {
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Critical, "卸载失败");
             }
             catch (Exception ex)
             {
@@ -152,10 +157,8 @@ namespace Yuzu_Install_Tool
                     for (int i = 0; i <= loopTo; i++)
                     {
                         var myitem = ListBox1.Items[i].ToString();
-                        // This is an ordinal string compare, which orders build numbers correctly
-                        // only when both have the same length. For example, "3012" < "3100" marks
-                        // 3012 as older than the latest build.
-                        if (string.CompareOrdinal(myitem, sendNo) < 0)
+                        // Build numbers are compared as numbers, so that "999" comes before "1000".
+                        if (Conversion.Val(myitem) < Conversion.Val(sendNo))
                             ListBox1.Items[i] = ListBox1.Items[i].ToString() + "  New";
                     }
                 }
@@ -256,7 +259,7 @@ namespace Yuzu_Install_Tool
             if (ListBox1.SelectedIndex != -1)
             {
                 var myItem = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
-                if (Interaction.MsgBox("取消关联 Yuzu EA " + myItem + " ? (取消关联不是卸载，而是删除列表中的项目)\r\n\r\n如要恢复，请单击左上角\"导入\"按钮.", MsgBoxStyle.YesNo | MsgBoxStyle.Critical | MsgBoxStyle.Question, "取消关联") == MsgBoxResult.Yes)
+                if (Interaction.MsgBox("取消关联 Yuzu EA " + myItem + " ? (取消关联不是卸载，而是删除列表中的项目)\r\n\r\n如要恢复，请单击左上角\"导入\"按钮.", MsgBoxStyle.YesNo | MsgBoxStyle.Critical, "取消关联") == MsgBoxResult.Yes)
                 {
                     var reg1 = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
                     var reg = reg1.OpenSubKey("YuzuTool", true);

@@ -238,6 +238,11 @@ namespace Yuzu_Install_Tool
             process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
             process.Start();
             process.WaitForExit();
+            if (process.ExitCode != 0)
+            {
+                Interaction.MsgBox(Application.StartupPath + "\\Bin\\Data.7z", MsgBoxStyle.Critical, "解压失败");
+                return;
+            }
             Interaction.MsgBox("prod.keys更新完成", MsgBoxStyle.OkOnly, "提示：");
         }
 
@@ -264,6 +269,11 @@ namespace Yuzu_Install_Tool
                 process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
                 process.Start();
                 process.WaitForExit();
+                if (process.ExitCode != 0)
+                {
+                    Interaction.MsgBox(openFileDialog.FileName, MsgBoxStyle.Critical, "解压失败");
+                    return;
+                }
                 Interaction.MsgBox("固件更新完成", MsgBoxStyle.OkOnly, "提示：");
             }
         }

@@ -285,16 +285,15 @@ namespace Yuzu_Install_Tool
 			base.FormBorderStyle = FormBorderStyle.FixedDialog;
 			base.ControlBox = false;
 			base.BackColor = Color.White;
-			// The versions are compared as ordinal strings, not as numbers. For example, "999"
-			// sorts after "1000", so that change would be reported as a downgrade.
-			if (Operators.CompareString(this.Label2.Text, this.Label3.Text, false) > 0)
+			// The versions are compared as numbers, so that "999" comes before "1000".
+			if (Conversion.Val(this.Label2.Text) > Conversion.Val(this.Label3.Text))
 			{
 				this.Label6.Text = "降低版本可能会出现问题";
 				return;
 			}
 			// Reinstalling the same version is refused. The form closes while it is still loading,
 			// so the confirm button can never run for equal versions.
-			if (Operators.CompareString(this.Label2.Text, this.Label3.Text, false) == 0)
+			if (Conversion.Val(this.Label2.Text) == Conversion.Val(this.Label3.Text))
 			{
 				MsgS msgS = new MsgS();
 				msgS.Label1.Text = "不可以安装同一版本";
@@ -303,7 +302,7 @@ namespace Yuzu_Install_Tool
 				base.Close();
 				return;
 			}
-			if (Operators.CompareString(this.Label2.Text, this.Label3.Text, false) < 0)
+			if (Conversion.Val(this.Label2.Text) < Conversion.Val(this.Label3.Text))
 			{
 				this.Label6.Text = "升级版本将保留用户数据";
 			}
@@ -349,12 +348,17 @@ namespace Yuzu_Install_Tool
 			Process process = new Process();
 			process.StartInfo.FileName = Application.StartupPath + "\\Bin\\WinRAR.exe";
 			// WinRAR's "x" command extracts with full paths. Both paths are quoted to allow spaces
-			// in them. The exit code is never checked, so a failed extraction still moves on to
-			// the registry update.
+			// in them. A failed extraction is reported, and the old version stays registered.
 			process.StartInfo.Arguments = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(" x \"", objectValue2), "\" \""), text), "\\\\"), "\""));
 			process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
 			process.Start();
 			process.WaitForExit();
+			if (process.ExitCode != 0)
+			{
+				MyProject.Forms.YuzuUpdateLog.Hide();
+				Interaction.MsgBox(objectValue2, MsgBoxStyle.Critical, "解压失败，已中止更新");
+				return;
+			}
 			RegistryKey registryKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
 			// The new version's key is created before the old one is deleted. DeleteSubKey throws
 			// if the old key is missing, and it also throws if the old version has subkeys of its

@@ -87,6 +87,21 @@ namespace InstallTool.Tests
         }
 
         [Fact]
+        public void AFirmwareThatFailsToUnpackStopsTheInstallUnregistered()
+        {
+            var package = Package(Work, "3012");
+            var folder = Directory.CreateDirectory(Path.Combine(Work, "emu")).FullName;
+            var firmware = Path.Combine(Work, "registered-13.2.1.zip");
+            File.WriteAllText(firmware, "not an archive");
+            Choose(package, firmware, folder);
+            Confirm();
+            Assert.Equal(new[] { "解压失败，已中止安装" }, said);
+            Assert.Null(Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool\3012"));
+            Assert.True(form1.Visible && form1.Enabled);
+            Assert.False(MyProject.Forms.Insted.Visible);
+        }
+
+        [Fact]
         public void AWronglyNamedPackageIsRefused()
         {
             var package = Package(Work, "3012", "yuzu-3012.7z");

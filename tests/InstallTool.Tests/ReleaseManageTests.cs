@@ -50,7 +50,27 @@ namespace InstallTool.Tests
         [Fact]
         public void UninstallRemovesKeyAndFolderWhileUnlinkRemovesOnlyTheKey()
         {
+            // A folder whose files can't be deleted keeps the build registered, and the error is
+            // shown. Root is refused only by an immutable folder.
             manage.ListBox1.SelectedItem = "3010";
+            var plugins = "\"" + Path.Combine(Folder("3010"), "plugins") + "\"";
+            var root = Run("id", "-u").Trim() == "0";
+            Run(root ? "chattr" : "chmod", (root ? "+i " : "a-w ") + plugins);
+            try
+            {
+                Reply(said, DialogResult.Yes);
+                Reply(said);
+                manage.Button1.PerformClick();
+            }
+            finally
+            {
+                Run(root ? "chattr" : "chmod", (root ? "-i " : "u+w ") + plugins);
+            }
+            Assert.Equal(new[] { "卸载", "卸载失败" }, said);
+            Assert.Contains("3010", Versions);
+            Assert.NotNull(Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool\3010"));
+
+            said.Clear();
             Reply(said, DialogResult.Yes);
             manage.Button1.PerformClick();
             Assert.Equal(new[] { "3012" }, Versions);
@@ -97,19 +117,23 @@ namespace InstallTool.Tests
             Directory.CreateDirectory(Path.Combine(Work, "fw"));
             File.WriteAllText(Path.Combine(Work, "fw", "new.nca"), "new");
             Pack(Path.Combine(Work, "firmware.7z"), Path.Combine(Work, "fw"), "new.nca");
+            File.WriteAllText(Path.Combine(Work, "broken.7z"), "not an archive");
             manage.ListBox1.SelectedItem = "3012";
             Answer(form =>
             {
                 var updateKey = (UpdateKey)form;
                 Reply(said);
                 updateKey.Button1.PerformClick();
+                PickFile(Path.Combine(Work, "broken.7z"));
+                Reply(said);
+                updateKey.Button13.PerformClick();
                 PickFile(Path.Combine(Work, "firmware.7z"));
                 Reply(said);
                 updateKey.Button13.PerformClick();
                 updateKey.Close();
             });
             manage.Button8.PerformClick();
-            Assert.Equal(new[] { "提示：", "提示：" }, said);
+            Assert.Equal(new[] { "提示：", "解压失败", "提示：" }, said);
             Assert.Equal(new[] { "prod.keys" }, Directory.GetFiles(Path.Combine(Folder("3012"), "user", "keys")).Select(Path.GetFileName));
             Assert.Equal(new[] { "new.nca" }, Directory.GetFileSystemEntries(registered).Select(Path.GetFileName));
         }

@@ -56,6 +56,26 @@ namespace InstallTool.Tests
         }
 
         [Fact]
+        public void APackageThatFailsToUnpackIsReportedAndTheBuildStaysRegistered()
+        {
+            var package = Path.Combine(Work, "Windows-Yuzu-EA-3012.7z");
+            File.WriteAllText(package, "not an archive");
+            var tool = Start("Yuzu Tool.exe");
+            Click("管理已安装的版本");
+            Click("导入(Beta)", 15, 100);
+            Click("选择升级包");
+            Type(package);
+            Click("心已");
+            Click("解压失败，已中止更新");
+            Click("OK");
+
+            var registry = Path.Combine(Home, ".mono", "registry", "CurrentUser", "software", "yuzutool");
+            Assert.True(Directory.Exists(Path.Combine(registry, "3010")));
+            Assert.False(Directory.Exists(Path.Combine(registry, "3012")));
+            Assert.False(tool.HasExited);
+        }
+
+        [Fact]
         public void AnUpgradeReplacesTheBuildKeepsUserMovesTheKeyAndRestartsTheTool()
         {
             File.WriteAllText(Path.Combine(Folder("3010"), "version.txt"), "old");
