@@ -62,15 +62,19 @@ Public Class Form1
         Comp = 0
         My.Computer.Network.DownloadFile(ToolLink, Application.StartupPath & "\ToolUpdate.zip")
         Comp = 1
-        Label4.Text = "100 %"
+        Invoke(Sub() Label4.Text = "100 %")
         '开始解压文件===============================================================================================
-        File.Copy(Application.StartupPath & "\Bin\WinRAR.exe", Application.StartupPath & "\WinRAR.exe")
+        File.Copy(Application.StartupPath & "\Bin\WinRAR.exe", Application.StartupPath & "\WinRAR.exe", True)
         Dim WFES As New Process
         WFES.StartInfo.FileName = Application.StartupPath & "\WinRAR.exe"
         WFES.StartInfo.Arguments = "x """ & Application.StartupPath & "\ToolUpdate.zip"" """ & Application.StartupPath & "\ToolUpdate\\"""
         WFES.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         WFES.Start()
         WFES.WaitForExit()
+        If WFES.ExitCode <> 0 Then
+            Invoke(Sub() MsgBox(Application.StartupPath & "\ToolUpdate.zip", vbSystemModal Or vbCritical, "解压失败，已中止更新"))
+            End
+        End If
         '删除临时文件==============================================================================================
         File.Delete(Application.StartupPath & "\WinRAR.exe")
         File.Delete(Application.StartupPath & "\ToolUpdate.zip")
@@ -102,7 +106,7 @@ Public Class Form1
         File.Copy(Application.StartupPath & "\ToolUpdate\Yuzu Tool.exe", Application.StartupPath & "\Yuzu Tool.exe")
 
         My.Computer.FileSystem.RenameFile(Application.StartupPath & "\ToolUpdate\ToolUpdate.exe", "New.ToolUpdate.exe")
-        File.Copy(Application.StartupPath & "\ToolUpdate\New.ToolUpdate.exe", Application.StartupPath & "\New.ToolUpdate.exe")
+        File.Copy(Application.StartupPath & "\ToolUpdate\New.ToolUpdate.exe", Application.StartupPath & "\New.ToolUpdate.exe", True)
         IO.Directory.Delete(Application.StartupPath & "\ToolUpdate", True)
 
         Dim sw As IO.StreamWriter
@@ -121,15 +125,21 @@ Public Class Form1
     Private Sub ThrProg()
 
         Dim FileSize As Object
-        FileSize = WebRequest.Create(ToolLink).GetResponse.Headers.Get("Content-Length")
+        Using Response = WebRequest.Create(ToolLink).GetResponse
+            FileSize = Response.Headers.Get("Content-Length")
+        End Using
         Do Until Comp = 1
             Thread.Sleep(50)
             Application.DoEvents()
             If Comp = 1 Then Exit Do
 
             Dim F As New System.IO.FileInfo(Application.StartupPath & "\ToolUpdate.zip")
-            ProgressBar1.Value = Math.Round(F.Length / FileSize * 100)
-            Label4.Text = Math.Round(F.Length / FileSize * 100) & " %"
+            If F.Exists Then
+                Invoke(Sub()
+                           ProgressBar1.Value = Math.Round(F.Length / FileSize * 100)
+                           Label4.Text = Math.Round(F.Length / FileSize * 100) & " %"
+                       End Sub)
+            End If
 
         Loop
     End Sub

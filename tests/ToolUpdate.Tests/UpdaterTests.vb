@@ -129,6 +129,21 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub AZipThatFailsToUnpackIsReportedAndTheToolLeftInPlace()
+        File.WriteAllText(Path.Combine(Updates, "ToolUpdate.zip"), "not an archive")
+        File.WriteAllText(Path.Combine(Updates, "toolchangelog.txt"), "9.9")
+        Serve("9.9")
+        Dim updater = Start("ToolUpdate.exe")
+        Click("OK")
+        Click("解压失败，已中止更新")
+        Click("OK")
+        Assert.True(updater.WaitForExit(30000))
+        For Each item In {"Yuzu Tool.exe", "HtmlAgilityPack.dll", "ToolVer.txt", "Bin/Data.7z"}
+            Assert.True(File.Exists(Path.Combine(Folder, item)), item)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Form1sOnlineUpdateStartsTheUpdaterAndEndsTheTool()
         Serve(File.ReadAllText(Path.Combine(Folder, "ToolVer.txt")))
         Dim tool = Start("Yuzu Tool.exe")
