@@ -148,22 +148,22 @@ namespace Yuzu_Install_Tool
 
         private void Button2_Click(object sender, EventArgs e)
         {
-            var reg = MyProject.Computer.Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool", true);
-            string text = null;
+            var toolKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool", true);
+            string message = null;
             if (string.CompareOrdinal(TextBox1.Text, "") == 0 || string.CompareOrdinal(TextBox2.Text, "") == 0)
-                text = "请选择文件夹并填写版本";
-            else if (reg.OpenSubKey(TextBox2.Text) != null)
-                text = "该版本已存在";
-            if (text != null)
+                message = "请选择文件夹并填写版本";
+            else if (toolKey.OpenSubKey(TextBox2.Text) != null)
+                message = "该版本已存在";
+            if (message != null)
             {
-                var withBlock = new MsgS();
-                withBlock.Label1.Text = text;
-                withBlock.Text = " ";
-                withBlock.ShowDialog();
+                var msgS = new MsgS();
+                msgS.Label1.Text = message;
+                msgS.Text = " ";
+                msgS.ShowDialog();
                 return;
             }
 
-            reg.CreateSubKey(TextBox2.Text, true).SetValue("InstallFolder", TextBox1.Text);
+            toolKey.CreateSubKey(TextBox2.Text, true).SetValue("InstallFolder", TextBox1.Text);
             MyProject.Forms.ReleaseManage.ListBox1.Items.Add(TextBox2.Text);
             MyProject.Forms.ReleaseManage.ListBox2.Items.Add(TextBox1.Text);
             Close();

@@ -1254,25 +1254,25 @@ namespace Yuzu_Install_Tool
 				enumerator = TabPage1.Controls.GetEnumerator();
 				while (enumerator.MoveNext())
 				{
-					object objectValue = RuntimeHelpers.GetObjectValue(enumerator.Current);
-					if (objectValue is PictureBox)
+					object control = RuntimeHelpers.GetObjectValue(enumerator.Current);
+					if (control is PictureBox)
 					{
-						NewLateBinding.LateSet(objectValue, null, "SizeMode", new object[1]
+						NewLateBinding.LateSet(control, null, "SizeMode", new object[1]
 						{
 							PictureBoxSizeMode.Zoom
 						}, null, null);
 					}
-					if (objectValue is Button)
+					if (control is Button)
 					{
-						NewLateBinding.LateSetComplex(NewLateBinding.LateGet(objectValue, null, "FlatAppearance", new object[0], null, null, null), null, "BorderColor", new object[1]
+						NewLateBinding.LateSetComplex(NewLateBinding.LateGet(control, null, "FlatAppearance", new object[0], null, null, null), null, "BorderColor", new object[1]
 						{
 							Color.FromArgb(195, 195, 195)
 						}, null, null, false, true);
-						NewLateBinding.LateSet(objectValue, null, "ForeColor", new object[1]
+						NewLateBinding.LateSet(control, null, "ForeColor", new object[1]
 						{
 							Color.FromArgb(86, 86, 86)
 						}, null, null);
-						NewLateBinding.LateSetComplex(NewLateBinding.LateGet(objectValue, null, "FlatAppearance", new object[0], null, null, null), null, "MouseDownBackColor", new object[1]
+						NewLateBinding.LateSetComplex(NewLateBinding.LateGet(control, null, "FlatAppearance", new object[0], null, null, null), null, "MouseDownBackColor", new object[1]
 						{
 							Color.White
 						}, null, null, false, true);
@@ -1337,7 +1337,6 @@ namespace Yuzu_Install_Tool
 			catch (System.Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				System.Exception ex2 = ex;
 				MsgS msgS2 = new MsgS();
 				msgS2.Label1.Text = "无法连接至服务器";
 				msgS2.Text = " ";
@@ -1365,9 +1364,9 @@ namespace Yuzu_Install_Tool
 				if (Operators.CompareString(Strings.Left(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 16), "windows-yuzu-ea-", false) == 0)
 				{
 					MyProject.Computer.FileSystem.RenameFile(openFileDialog.FileName, Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4));
-					string text = "Windows-Yuzu-EA-" + Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4) + ".7z";
-					MyProject.Computer.FileSystem.RenameFile(MyProject.Computer.FileSystem.GetParentPath(openFileDialog.FileName) + "\\" + Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4), text);
-					TextBox1.Text = MyProject.Computer.FileSystem.GetParentPath(openFileDialog.FileName) + "\\" + text;
+					string newName = "Windows-Yuzu-EA-" + Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4) + ".7z";
+					MyProject.Computer.FileSystem.RenameFile(MyProject.Computer.FileSystem.GetParentPath(openFileDialog.FileName) + "\\" + Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4), newName);
+					TextBox1.Text = MyProject.Computer.FileSystem.GetParentPath(openFileDialog.FileName) + "\\" + newName;
 					Label7.Text = Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4);
 				}
 				else if (Operators.CompareString(Strings.Left(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 16), "Windows-Yuzu-EA-", false) == 0)

@@ -118,9 +118,9 @@ namespace Yuzu_Install_Tool
 
         private void Button1_Click(object sender, EventArgs e)
         {
-            var StartUpKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool", true);
+            var toolKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey(@"SOFTWARE\YuzuTool", true);
 
-            if (StartUpKey == null || StartUpKey.OpenSubKey(MyProject.Forms.Form1.Label7.Text) == null)
+            if (toolKey == null || toolKey.OpenSubKey(MyProject.Forms.Form1.Label7.Text) == null)
             {
                 if (!Directory.Exists($"{MyProject.Forms.Form1.Label13.Text}\\yuzu-windows-msvc-early-access"))
                 {
@@ -128,80 +128,76 @@ namespace Yuzu_Install_Tool
                     MyProject.Forms.Form1.Hide();
                     MyProject.Forms.Insted.Show();
                     MyProject.Forms.Insted.TextBox1.AppendText("开始安装..." + System.Environment.NewLine);
-                    var FileX = MyProject.Forms.Form1.TextBox1.Text;
-                    var FileXx = MyProject.Forms.Form1.TextBox2.Text;
-                    string FileInsLocate = MyProject.Forms.Form1.Label13.Text;
+                    var packageFile = MyProject.Forms.Form1.TextBox1.Text;
+                    var firmwareFile = MyProject.Forms.Form1.TextBox2.Text;
+                    string installFolder = MyProject.Forms.Form1.Label13.Text;
 
-                    MyProject.Forms.Insted.TextBox1.AppendText("解压 " + FileX + Environment.NewLine + Environment.NewLine);
-                    Process startX = new Process();
-                    startX.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
-                    startX.StartInfo.Arguments = " x \"" + FileX + "\" \"" + FileInsLocate + "\"";
-                    startX.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
-                    startX.Start();
-                    if (!Unpacked(startX, FileX))
+                    MyProject.Forms.Insted.TextBox1.AppendText("解压 " + packageFile + Environment.NewLine + Environment.NewLine);
+                    Process unpackPackage = new Process();
+                    unpackPackage.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
+                    unpackPackage.StartInfo.Arguments = " x \"" + packageFile + "\" \"" + installFolder + "\"";
+                    unpackPackage.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
+                    unpackPackage.Start();
+                    if (!Unpacked(unpackPackage, packageFile))
                         return;
                     MyProject.Forms.Insted.TextBox1.AppendText("成功创建User文件夹" + System.Environment.NewLine);
-                    Directory.CreateDirectory(FileInsLocate + @"\yuzu-windows-msvc-early-access\user");
+                    Directory.CreateDirectory(installFolder + @"\yuzu-windows-msvc-early-access\user");
                     MyProject.Forms.Insted.TextBox1.AppendText("解压 " + Application.StartupPath + @"\Bin\Data.7z" + Environment.NewLine + Environment.NewLine);
-                    var RAR_Wx = new Process();
-                    RAR_Wx.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
-                    RAR_Wx.StartInfo.Arguments = " x \"" + Application.StartupPath + @"\Bin\Data.7z" + "\"" + " \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\\" + "\"";
-                    RAR_Wx.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
-                    RAR_Wx.Start();
-                    if (!Unpacked(RAR_Wx, Application.StartupPath + @"\Bin\Data.7z"))
+                    var unpackData = new Process();
+                    unpackData.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
+                    unpackData.StartInfo.Arguments = " x \"" + Application.StartupPath + @"\Bin\Data.7z" + "\"" + " \"" + installFolder + @"\yuzu-windows-msvc-early-access\user\\" + "\"";
+                    unpackData.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
+                    unpackData.Start();
+                    if (!Unpacked(unpackData, Application.StartupPath + @"\Bin\Data.7z"))
                         return;
                     MyProject.Forms.Insted.TextBox1.AppendText("初始化模拟器..." + Environment.NewLine);
-                    Process yuzuX = new Process();
-                    yuzuX.StartInfo.FileName = FileInsLocate + @"\yuzu-windows-msvc-early-access\yuzu.exe";
-                    yuzuX.StartInfo.WindowStyle = ProcessWindowStyle.Minimized;
-                    yuzuX.Start();
-                    yuzuX.WaitForInputIdle();
+                    Process yuzu = new Process();
+                    yuzu.StartInfo.FileName = installFolder + @"\yuzu-windows-msvc-early-access\yuzu.exe";
+                    yuzu.StartInfo.WindowStyle = ProcessWindowStyle.Minimized;
+                    yuzu.Start();
+                    yuzu.WaitForInputIdle();
                     System.Threading.Thread.Sleep(2500);
 
                     try
                     {
-                        Process ProcessL;
-                        ProcessL = Process.GetProcessById(yuzuX.Id);
-                        ProcessL.Kill();
+                        Process.GetProcessById(yuzu.Id).Kill();
                     }
-                    catch (Exception ex)
+                    catch (Exception)
                     {
                     }
 
                     System.Threading.Thread.Sleep(500);
-                    MyProject.Forms.Insted.TextBox1.AppendText("成功，已终止进程PID为:" + Conversions.ToString(yuzuX.Id) + System.Environment.NewLine+System.Environment.NewLine);
-                    MyProject.Forms.Insted.TextBox1.AppendText("解压 " + FileXx + "\r\n");
+                    MyProject.Forms.Insted.TextBox1.AppendText("成功，已终止进程PID为:" + Conversions.ToString(yuzu.Id) + System.Environment.NewLine+System.Environment.NewLine);
+                    MyProject.Forms.Insted.TextBox1.AppendText("解压 " + firmwareFile + "\r\n");
+                    var unpackFirmware = new Process();
+                    unpackFirmware.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
+                    unpackFirmware.StartInfo.Arguments = "x \"" + firmwareFile + "\" \"" + installFolder + @"\yuzu-windows-msvc-early-access\user\nand\system\Contents\registered\\""";
+                    unpackFirmware.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
+                    unpackFirmware.Start();
+                    if (!Unpacked(unpackFirmware, firmwareFile))
+                        return;
+
+                    if (MyProject.Forms.Form1.CheckBox1.Checked)
                     {
-                        var withBlock = new Process();
-                        withBlock.StartInfo.FileName = Application.StartupPath + @"\Bin\WinRAR.exe";
-                        withBlock.StartInfo.Arguments = "x \"" + FileXx + "\" \"" + FileInsLocate + @"\yuzu-windows-msvc-early-access\user\nand\system\Contents\registered\\""";
-                        withBlock.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
-                        withBlock.Start();
-                        if (!Unpacked(withBlock, FileXx))
-                            return;
-
-                        if (MyProject.Forms.Form1.CheckBox1.Checked)
-                        {
-                            string GetPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop);
-                            object ObjShell = RuntimeHelpers.GetObjectValue(NewLateBinding.LateGet(Interaction.CreateObject("WScript.Shell", ""), null, "CreateShortcut", new object[] { GetPath + @"\Yuzu.lnk" }, null, null, null));                              // 创建快捷方式
-                            NewLateBinding.LateSet(ObjShell, null, "TargetPath", new object[] { FileInsLocate + @"\yuzu-windows-msvc-early-access\yuzu.exe" }, null, null);       // 要创建快捷方式的路径
-                            NewLateBinding.LateSet(ObjShell, null, "IconLocation", new object[] { FileInsLocate + @"\yuzu-windows-msvc-early-access\yuzu.exe,0" }, null, null);   // 快捷方式的图标路径
-                            NewLateBinding.LateSet(ObjShell, null, "WorkingDirectory", new object[] { FileInsLocate + @"\yuzu-windows-msvc-early-access\" }, null, null);         // 快捷方式的工作目录
-                            NewLateBinding.LateCall(ObjShell, null, "Save", new object[] { }, null, null, null, true);
-                        }
-
-                        System.Threading.Thread.Sleep(600);
-                        Application.DoEvents();
-                        MyProject.Forms.Insted.TextBox1.AppendText("创建ID");
-                        var Registry = MyProject.Computer.Registry.CurrentUser.OpenSubKey(@"SOFTWARE", true);
-                        if (Registry.OpenSubKey("YuzuTool") == null)
-                        {
-                            Registry.CreateSubKey("YuzuTool");
-                        }
-
-                        var StartUpKeyX = Registry.OpenSubKey("YuzuTool", true).CreateSubKey(MyProject.Forms.Form1.Label7.Text, true);
-                        StartUpKeyX.SetValue("InstallFolder", FileInsLocate + @"\yuzu-windows-msvc-early-access");
+                        string desktop = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop);
+                        object shortcut = RuntimeHelpers.GetObjectValue(NewLateBinding.LateGet(Interaction.CreateObject("WScript.Shell", ""), null, "CreateShortcut", new object[] { desktop + @"\Yuzu.lnk" }, null, null, null));                              // 创建快捷方式
+                        NewLateBinding.LateSet(shortcut, null, "TargetPath", new object[] { installFolder + @"\yuzu-windows-msvc-early-access\yuzu.exe" }, null, null);       // 要创建快捷方式的路径
+                        NewLateBinding.LateSet(shortcut, null, "IconLocation", new object[] { installFolder + @"\yuzu-windows-msvc-early-access\yuzu.exe,0" }, null, null);   // 快捷方式的图标路径
+                        NewLateBinding.LateSet(shortcut, null, "WorkingDirectory", new object[] { installFolder + @"\yuzu-windows-msvc-early-access\" }, null, null);         // 快捷方式的工作目录
+                        NewLateBinding.LateCall(shortcut, null, "Save", new object[] { }, null, null, null, true);
                     }
+
+                    System.Threading.Thread.Sleep(600);
+                    Application.DoEvents();
+                    MyProject.Forms.Insted.TextBox1.AppendText("创建ID");
+                    var softwareKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey(@"SOFTWARE", true);
+                    if (softwareKey.OpenSubKey("YuzuTool") == null)
+                    {
+                        softwareKey.CreateSubKey("YuzuTool");
+                    }
+
+                    var versionKey = softwareKey.OpenSubKey("YuzuTool", true).CreateSubKey(MyProject.Forms.Form1.Label7.Text, true);
+                    versionKey.SetValue("InstallFolder", installFolder + @"\yuzu-windows-msvc-early-access");
 
                     // 关闭窗体
                     MyProject.Forms.Insted.Hide();

@@ -33,17 +33,17 @@ namespace Yuzu_Install_Tool
 
             ListBox1.Items.Clear();
             ListBox2.Items.Clear();
-            var reg1 = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
-            var reg = reg1.OpenSubKey("YuzuTool", true);
-            var verArr = reg.GetSubKeyNames();
-            foreach (var ver in verArr)
+            var softwareKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
+            var toolKey = softwareKey.OpenSubKey("YuzuTool", true);
+            var versions = toolKey.GetSubKeyNames();
+            foreach (var ver in versions)
             {
                 ListBox1.Items.Add(ver);
                 // Each version subkey adds its InstallFolder once per value it holds. ListBox2
                 // stays index-aligned with ListBox1 only while every version key holds exactly one
                 // value, and the selection sync and BootApp depend on that alignment.
-                foreach (var Value in reg.OpenSubKey(ver).GetValueNames())
-                    ListBox2.Items.Add(reg.OpenSubKey(ver).GetValue("InstallFolder"));
+                foreach (var Value in toolKey.OpenSubKey(ver).GetValueNames())
+                    ListBox2.Items.Add(toolKey.OpenSubKey(ver).GetValue("InstallFolder"));
             }
             Label2.Text = "";
         }
@@ -54,11 +54,11 @@ namespace Yuzu_Install_Tool
         {
             // The two lists mirror each other by index. Assigning an unchanged index does not
             // raise SelectedIndexChanged again, so this pair of handlers does not loop.
-            ListBox2.SelectedIndex = (ListBox1.SelectedIndex);
+            ListBox2.SelectedIndex = ListBox1.SelectedIndex;
         }
         private void ListBox2_SelectedIndexChanged(object sender, EventArgs e)
         {
-            ListBox1.SelectedIndex = (ListBox2.SelectedIndex);
+            ListBox1.SelectedIndex = ListBox2.SelectedIndex;
 
         }
 
@@ -78,13 +78,12 @@ namespace Yuzu_Install_Tool
             {
                 // With nothing selected, SelectedItem is null. The resulting exception is caught
                 // and the launch is silently skipped.
-                var myFolder = ListBox2.SelectedItem.ToString();
-                Process.Start(myFolder + "\\yuzu.exe");
+                var installFolder = ListBox2.SelectedItem.ToString();
+                Process.Start(installFolder + "\\yuzu.exe");
             }
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var exception = ex;
                 ProjectData.ClearProjectError();
             }
         }
@@ -92,29 +91,28 @@ namespace Yuzu_Install_Tool
         {
             try
             {
-                var myFolder = ListBox2.SelectedItem.ToString();
+                var installFolder = ListBox2.SelectedItem.ToString();
                 // The first 4 characters are the registry key name. This also drops the "  New"
                 // suffix that Button2 may have appended, e.g. "3012  New" gives "3012".
-                var myItem = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
+                var version = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
 
-                if (Interaction.MsgBox("卸载 Yuzu EA " + myItem + " ? 一并删除所有组件和user?\r\n\r\n(并非取消关联！！)此操作无法恢复", MsgBoxStyle.YesNo | MsgBoxStyle.Critical, "卸载") == MsgBoxResult.Yes)
+                if (Interaction.MsgBox("卸载 Yuzu EA " + version + " ? 一并删除所有组件和user?\r\n\r\n(并非取消关联！！)此操作无法恢复", MsgBoxStyle.YesNo | MsgBoxStyle.Critical, "卸载") == MsgBoxResult.Yes)
                 {
-                    var reg1 = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
-                    var reg = reg1.OpenSubKey("YuzuTool", true);
+                    var softwareKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
+                    var toolKey = softwareKey.OpenSubKey("YuzuTool", true);
                     // The folder is removed before the registry key, so that a folder that can't be
                     // deleted leaves the build registered; the error is shown below.
-                    if (System.IO.Directory.Exists(myFolder))
-                        System.IO.Directory.Delete(myFolder, true);
-                    reg.DeleteSubKey(myItem);
+                    if (System.IO.Directory.Exists(installFolder))
+                        System.IO.Directory.Delete(installFolder, true);
+                    toolKey.DeleteSubKey(version);
                     ListBox1.Items.Clear();
                     ListBox2.Items.Clear();
-                    var reg2 = reg1.OpenSubKey("YuzuTool", true);
-                    var verArr = reg2.GetSubKeyNames();
-                    foreach (var ver in verArr)
+                    var versions = toolKey.GetSubKeyNames();
+                    foreach (var ver in versions)
                     {
                         ListBox1.Items.Add(ver);
-                        foreach (var Value in reg2.OpenSubKey(ver).GetValueNames())
-                            ListBox2.Items.Add(reg2.OpenSubKey(ver).GetValue("InstallFolder"));
+                        foreach (var Value in toolKey.OpenSubKey(ver).GetValueNames())
+                            ListBox2.Items.Add(toolKey.OpenSubKey(ver).GetValue("InstallFolder"));
                     }
                 }
             }
@@ -125,7 +123,6 @@ namespace Yuzu_Install_Tool
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var exception = ex;
                 ProjectData.ClearProjectError();
             }
         }
@@ -135,10 +132,10 @@ namespace Yuzu_Install_Tool
             // Only ListBox1 is rebuilt, which strips earlier "New" suffixes. ListBox2 keeps its
             // items, so the indices still match.
             ListBox1.Items.Clear();
-            var reg1 = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
-            var reg = reg1.OpenSubKey("YuzuTool", true);
-            var verArr = reg.GetSubKeyNames();
-            foreach (var ver in verArr)
+            var softwareKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
+            var toolKey = softwareKey.OpenSubKey("YuzuTool", true);
+            var versions = toolKey.GetSubKeyNames();
+            foreach (var ver in versions)
                 ListBox1.Items.Add(ver);
 
             try
@@ -146,19 +143,19 @@ namespace Yuzu_Install_Tool
                 HtmlWeb web = new HtmlWeb();
                 var doc = web.Load(MySettingsProperty.Settings.VersionPage);
                 var htmlNode = doc.DocumentNode;
-                var node = htmlNode.SelectNodes(@"/html/body/div[2]/div/div[2]/a[1]");
-                foreach (var no in node)
+                var links = htmlNode.SelectNodes(@"/html/body/div[2]/div/div[2]/a[1]");
+                foreach (var link in links)
                 {
                     // The last 4 characters of the link text are taken as the latest build number
                     // and kept in Label2 for Button4.
-                    var sendNo = Strings.Right(no.InnerText, 4);
-                    Label2.Text = sendNo;
+                    var latestBuild = Strings.Right(link.InnerText, 4);
+                    Label2.Text = latestBuild;
                     var loopTo = ListBox1.Items.Count - 1;
                     for (int i = 0; i <= loopTo; i++)
                     {
-                        var myitem = ListBox1.Items[i].ToString();
+                        var item = ListBox1.Items[i].ToString();
                         // Build numbers are compared as numbers, so that "999" comes before "1000".
-                        if (Conversion.Val(myitem) < Conversion.Val(sendNo))
+                        if (Conversion.Val(item) < Conversion.Val(latestBuild))
                             ListBox1.Items[i] = ListBox1.Items[i].ToString() + "  New";
                     }
                 }
@@ -169,20 +166,15 @@ namespace Yuzu_Install_Tool
 
             catch (Exception ex)
             {
-                {
-                    ProjectData.SetProjectError(ex);
-                    Exception exception = ex;
-                    {
-                        var withBlock = new MsgS();
-                        withBlock.Label1.Text = "无法连接至服务器";
-                        withBlock.Text = " ";
-                        withBlock.ShowDialog();
-                    }
+                ProjectData.SetProjectError(ex);
+                var msgS = new MsgS();
+                msgS.Label1.Text = "无法连接至服务器";
+                msgS.Text = " ";
+                msgS.ShowDialog();
 
-                    ListBox1.SelectedIndex = ListBox2.SelectedIndex;
+                ListBox1.SelectedIndex = ListBox2.SelectedIndex;
 
-                    ProjectData.ClearProjectError();
-                }
+                ProjectData.ClearProjectError();
             }
         }
 
@@ -190,49 +182,43 @@ namespace Yuzu_Install_Tool
         {
             if (ListBox1.SelectedIndex != -1)
             {
-                var openDia = new OpenFileDialog();
+                var openFileDialog = new OpenFileDialog();
 
 
-                openDia.Filter = "Yuzu程序包|*.7z";
-                if (openDia.ShowDialog() == DialogResult.OK)
+                openFileDialog.Filter = "Yuzu程序包|*.7z";
+                if (openFileDialog.ShowDialog() == DialogResult.OK)
                 {
                     // 16 is the length of "Windows-Yuzu-EA-", so only packages with that exact
                     // prefix are accepted.
-                    if (string.CompareOrdinal(Strings.Left(MyProject.Computer.FileSystem.GetName(openDia.FileName), 16), "Windows-Yuzu-EA-") == 0)
+                    if (string.CompareOrdinal(Strings.Left(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 16), "Windows-Yuzu-EA-") == 0)
                     {
-                        {
-                            var withBlock = MyProject.Forms.YuzuUpdate;
-                            withBlock.Label2.Text = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
-                            // The Tags pass full paths to YuzuUpdate: the install folder here and
-                            // the package file below.
-                            withBlock.Label2.Tag = ListBox2.SelectedItem.ToString();
-                            // This is the build number from a name such as
-                            // "Windows-Yuzu-EA-1234.7z": Right 7 gives "1234.7z", then Left 4
-                            // gives "1234".
-                            withBlock.Label3.Text = Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openDia.FileName), 7), 4);
-                            withBlock.Label3.Tag = openDia.FileName;
-                            withBlock.ShowDialog();
-                        }
+                        var yuzuUpdate = MyProject.Forms.YuzuUpdate;
+                        yuzuUpdate.Label2.Text = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
+                        // The Tags pass full paths to YuzuUpdate: the install folder here and
+                        // the package file below.
+                        yuzuUpdate.Label2.Tag = ListBox2.SelectedItem.ToString();
+                        // This is the build number from a name such as
+                        // "Windows-Yuzu-EA-1234.7z": Right 7 gives "1234.7z", then Left 4
+                        // gives "1234".
+                        yuzuUpdate.Label3.Text = Strings.Left(Strings.Right(MyProject.Computer.FileSystem.GetName(openFileDialog.FileName), 7), 4);
+                        yuzuUpdate.Label3.Tag = openFileDialog.FileName;
+                        yuzuUpdate.ShowDialog();
                     }
                     else
                     {
-                        {
-                            var withBlock = new MsgS();
-                            withBlock.Label1.Text = "选择的文件有误";
-                            withBlock.Text = " ";
-                            withBlock.ShowDialog();
-                        }
+                        var msgS = new MsgS();
+                        msgS.Label1.Text = "选择的文件有误";
+                        msgS.Text = " ";
+                        msgS.ShowDialog();
                     }
                 }
             }
             else
             {
-                {
-                    var withBlock = new MsgS();
-                    withBlock.Label1.Text = "请选择一个项目";
-                    withBlock.Text = " ";
-                    withBlock.ShowDialog();
-                }
+                var msgS = new MsgS();
+                msgS.Label1.Text = "请选择一个项目";
+                msgS.Text = " ";
+                msgS.ShowDialog();
             }
         }
 
@@ -258,21 +244,20 @@ namespace Yuzu_Install_Tool
         {
             if (ListBox1.SelectedIndex != -1)
             {
-                var myItem = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
-                if (Interaction.MsgBox("取消关联 Yuzu EA " + myItem + " ? (取消关联不是卸载，而是删除列表中的项目)\r\n\r\n如要恢复，请单击左上角\"导入\"按钮.", MsgBoxStyle.YesNo | MsgBoxStyle.Critical, "取消关联") == MsgBoxResult.Yes)
+                var version = Strings.Left(ListBox1.SelectedItem.ToString(), 4);
+                if (Interaction.MsgBox("取消关联 Yuzu EA " + version + " ? (取消关联不是卸载，而是删除列表中的项目)\r\n\r\n如要恢复，请单击左上角\"导入\"按钮.", MsgBoxStyle.YesNo | MsgBoxStyle.Critical, "取消关联") == MsgBoxResult.Yes)
                 {
-                    var reg1 = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
-                    var reg = reg1.OpenSubKey("YuzuTool", true);
-                    reg.DeleteSubKey(myItem);
+                    var softwareKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
+                    var toolKey = softwareKey.OpenSubKey("YuzuTool", true);
+                    toolKey.DeleteSubKey(version);
                     ListBox1.Items.Clear();
                     ListBox2.Items.Clear();
-                    var reg2 = reg1.OpenSubKey("YuzuTool", true);
-                    var verArr = reg2.GetSubKeyNames();
-                    foreach (var ver in verArr)
+                    var versions = toolKey.GetSubKeyNames();
+                    foreach (var ver in versions)
                     {
                         ListBox1.Items.Add(ver);
-                        foreach (var Value in reg2.OpenSubKey(ver).GetValueNames())
-                            ListBox2.Items.Add(reg2.OpenSubKey(ver).GetValue("InstallFolder"));
+                        foreach (var Value in toolKey.OpenSubKey(ver).GetValueNames())
+                            ListBox2.Items.Add(toolKey.OpenSubKey(ver).GetValue("InstallFolder"));
                     }
                 }
             }
@@ -294,12 +279,10 @@ namespace Yuzu_Install_Tool
         {
             if (ListBox1.SelectedIndex == -1)
             {
-                {
-                    var withBlock = new MsgS();
-                    withBlock.Label1.Text = "请选择一个项目";
-                    withBlock.Text = " ";
-                    withBlock.ShowDialog();
-                }
+                var msgS = new MsgS();
+                msgS.Label1.Text = "请选择一个项目";
+                msgS.Text = " ";
+                msgS.ShowDialog();
             }
             else
             {

@@ -230,8 +230,8 @@ namespace Yuzu_Install_Tool
 
         private void Button1_Click(object sender, EventArgs e)
         {
-            foreach (var text in Directory.GetFiles(MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\keys\\"))
-                File.Delete(text);
+            foreach (var file in Directory.GetFiles(MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\keys\\"))
+                File.Delete(file);
             var process = new Process();
             process.StartInfo.FileName = Application.StartupPath + "\\Bin\\WinRAR.exe";
             process.StartInfo.Arguments = " x \"" + Application.StartupPath + "\\Bin\\Data.7z\" \"" + MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\\\\"";
@@ -254,13 +254,13 @@ namespace Yuzu_Install_Tool
             };
             if (openFileDialog.ShowDialog() == DialogResult.OK)
             {
-                foreach (var text in Directory.GetFiles(MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\nand\\system\\Contents\\registered\\"))
-                    File.Delete(text);
-                var array = Directory.GetDirectories(MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\nand\\system\\Contents\\registered\\");
-                for (var j = 0; j < array.Length; j = checked(j + 1))
+                foreach (var file in Directory.GetFiles(MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\nand\\system\\Contents\\registered\\"))
+                    File.Delete(file);
+                var folders = Directory.GetDirectories(MyProject.Forms.ReleaseManage.ListBox2.SelectedItem.ToString() + "\\user\\nand\\system\\Contents\\registered\\");
+                for (var j = 0; j < folders.Length; j = checked(j + 1))
                 {
-                    var text2 = array[j];
-                    Directory.Delete(text2, true);
+                    var folder = folders[j];
+                    Directory.Delete(folder, true);
                 }
 
                 var process = new Process();

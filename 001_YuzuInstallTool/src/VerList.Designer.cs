@@ -157,23 +157,21 @@ namespace Yuzu_Install_Tool
             try
             {
                 HtmlWeb htmlWeb = new HtmlWeb();
+                HtmlAgilityPack.HtmlDocument htmlDocument = htmlWeb.Load(MySettingsProperty.Settings.VersionPage);
+                HtmlNode documentNode = htmlDocument.DocumentNode;
+                HtmlNodeCollection htmlNodeCollection = documentNode.SelectNodes("/html/body/div[2]/div/div[2]");
+                foreach (HtmlNode htmlNode in htmlNodeCollection)
+                    TextBox1.Text = htmlNode.InnerText
+                        .Replace("Yuzu EA", "\r\nYuzu EA")
+                        .Replace("\t", "");
+                var lines = TextBox1.Lines;
+                foreach (var line in lines)
                 {
-                    HtmlAgilityPack.HtmlDocument htmlDocument = htmlWeb.Load(MySettingsProperty.Settings.VersionPage);
-                    HtmlNode documentNode = htmlDocument.DocumentNode;
-                    HtmlNodeCollection htmlNodeCollection = documentNode.SelectNodes("/html/body/div[2]/div/div[2]");
-                    foreach (HtmlNode htmlNode in htmlNodeCollection)
-                        TextBox1.Text = htmlNode.InnerText
-                            .Replace("Yuzu EA", "\r\nYuzu EA")
-                            .Replace("\t", "");
-                    var array = TextBox1.Lines;
-                    foreach (var text in array)
-                    {
-                        if (Strings.InStr(text, "Yuzu EA", CompareMethod.Binary) == 0) continue;
-                        ComboBox1.Items.Add(text);
-                    }
-
-                    ComboBox1.SelectedIndex = 0;
+                    if (Strings.InStr(line, "Yuzu EA", CompareMethod.Binary) == 0) continue;
+                    ComboBox1.Items.Add(line);
                 }
+
+                ComboBox1.SelectedIndex = 0;
             }
             catch (Exception ex)
             {
@@ -187,8 +185,8 @@ namespace Yuzu_Install_Tool
 
         private void Button1_Click(object sender, EventArgs e)
         {
-            var text = Strings.Right(ComboBox1.SelectedItem.ToString(), 4);
-            Process.Start("https://github.com/pineappleEA/pineapple-src/releases/download/EA-" + text + "/Windows-Yuzu-EA-" + text + ".7z");
+            var build = Strings.Right(ComboBox1.SelectedItem.ToString(), 4);
+            Process.Start("https://github.com/pineappleEA/pineapple-src/releases/download/EA-" + build + "/Windows-Yuzu-EA-" + build + ".7z");
             Close();
         }
     }

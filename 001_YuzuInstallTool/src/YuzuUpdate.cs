@@ -319,53 +319,53 @@ namespace Yuzu_Install_Tool
 			// Every step below runs on the UI thread. The log window may not repaint until the
 			// handler finishes, and the short sleep does not make it repaint.
 			MyProject.Forms.YuzuUpdateLog.Show();
-			object objectValue = RuntimeHelpers.GetObjectValue(this.Label2.Tag);
-			object objectValue2 = RuntimeHelpers.GetObjectValue(this.Label3.Tag);
+			string installFolder = Conversions.ToString(this.Label2.Tag);
+			string package = Conversions.ToString(this.Label3.Tag);
 			MyProject.Forms.YuzuUpdateLog.TextBox1.AppendText("删除全部旧的组件...\r\n\r\n");
 			Thread.Sleep(500);
 			// Only files at the top level of the install folder are deleted. The plugins folder is
 			// the only subfolder removed, so other subfolders and their user data stay in place.
-			foreach (string current in MyProject.Computer.FileSystem.GetFiles(Conversions.ToString(Operators.ConcatenateObject(objectValue, "\\"))))
+			foreach (string file in MyProject.Computer.FileSystem.GetFiles(installFolder + "\\"))
 			{
-				File.Delete(current);
-				MyProject.Forms.YuzuUpdateLog.TextBox1.AppendText("删除文件 -- " + current + "\r\n");
+				File.Delete(file);
+				MyProject.Forms.YuzuUpdateLog.TextBox1.AppendText("删除文件 -- " + file + "\r\n");
 			}
-			if (Directory.Exists(Conversions.ToString(Operators.ConcatenateObject(objectValue, "\\plugins"))))
+			if (Directory.Exists(installFolder + "\\plugins"))
 			{
-				Directory.Delete(Conversions.ToString(Operators.ConcatenateObject(objectValue, "\\plugins")), true);
-				MyProject.Forms.YuzuUpdateLog.TextBox1.AppendText(Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject("删除文件夹 -- ", objectValue), "\\plugins"), "\r\n"), "\r\n")));
+				Directory.Delete(installFolder + "\\plugins", true);
+				MyProject.Forms.YuzuUpdateLog.TextBox1.AppendText("删除文件夹 -- " + installFolder + "\\plugins\r\n\r\n");
 			}
 			// The archive is extracted into the parent of the install folder, so it is expected to
 			// contain the install folder itself. A trailing backslash is stripped so the path ends
 			// in exactly one backslash when it is passed on; it is written doubled before the
 			// closing quote, which a single backslash would escape.
-			string text = MyProject.Computer.FileSystem.GetParentPath(Conversions.ToString(objectValue));
-			if (Operators.CompareString(Strings.Right(text, 1), "\\", false) == 0)
+			string parentFolder = MyProject.Computer.FileSystem.GetParentPath(installFolder);
+			if (Operators.CompareString(Strings.Right(parentFolder, 1), "\\", false) == 0)
 			{
-				text = Strings.Left(text, checked(Strings.Len(text) - 1));
+				parentFolder = Strings.Left(parentFolder, checked(Strings.Len(parentFolder) - 1));
 			}
 			MyProject.Forms.YuzuUpdateLog.TextBox1.AppendText("解压新的组件...\r\n");
 			Process process = new Process();
 			process.StartInfo.FileName = Application.StartupPath + "\\Bin\\WinRAR.exe";
 			// WinRAR's "x" command extracts with full paths. Both paths are quoted to allow spaces
 			// in them. A failed extraction is reported, and the old version stays registered.
-			process.StartInfo.Arguments = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(" x \"", objectValue2), "\" \""), text), "\\\\"), "\""));
+			process.StartInfo.Arguments = " x \"" + package + "\" \"" + parentFolder + "\\\\\"";
 			process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
 			process.Start();
 			process.WaitForExit();
 			if (process.ExitCode != 0)
 			{
 				MyProject.Forms.YuzuUpdateLog.Hide();
-				Interaction.MsgBox(objectValue2, MsgBoxStyle.Critical, "解压失败，已中止更新");
+				Interaction.MsgBox(package, MsgBoxStyle.Critical, "解压失败，已中止更新");
 				return;
 			}
-			RegistryKey registryKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
+			RegistryKey softwareKey = MyProject.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE", true);
 			// The new version's key is created before the old one is deleted. DeleteSubKey throws
 			// if the old key is missing, and it also throws if the old version has subkeys of its
 			// own.
-			RegistryKey registryKey2 = registryKey.OpenSubKey("YuzuTool", true).CreateSubKey(this.Label3.Text, true);
-			registryKey.OpenSubKey("YuzuTool", true).DeleteSubKey(this.Label2.Text);
-			registryKey2.SetValue("InstallFolder", RuntimeHelpers.GetObjectValue(objectValue));
+			RegistryKey versionKey = softwareKey.OpenSubKey("YuzuTool", true).CreateSubKey(this.Label3.Text, true);
+			softwareKey.OpenSubKey("YuzuTool", true).DeleteSubKey(this.Label2.Text);
+			versionKey.SetValue("InstallFolder", installFolder);
 			MyProject.Forms.YuzuUpdateLog.Hide();
 			Interaction.MsgBox("更新完成.ヾ(≧▽≦*)o", MsgBoxStyle.OkOnly, "重启软件生效");
 			// A new instance is started before this one ends, so that the version list is read

@@ -187,7 +187,7 @@ namespace Yuzu_Install_Tool.My
             }
 
             [global::System.ComponentModel.EditorBrowsable(global::System.ComponentModel.EditorBrowsableState.Never)]
-            public override string? ToString()
+            public override string ToString()
             {
                 return base.ToString();
             }
@@ -588,7 +588,7 @@ namespace Yuzu_Install_Tool.My
 
             [global::System.ComponentModel.EditorBrowsable(global::System.ComponentModel.EditorBrowsableState.Never)]
             [global::System.Diagnostics.DebuggerHidden]
-            public override string? ToString()
+            public override string ToString()
             {
                 return base.ToString();
             }
