@@ -19,25 +19,25 @@ Public Class Form1
         End If
         My.Computer.Network.DownloadFile(VerLink, Application.StartupPath & "\ver.txt")
 
-        Dim myString As String()
-        Dim result As String
+        Dim VerLines As String()
+        Dim ServerVer As String
 
-        myString = File.ReadAllLines(Application.StartupPath & "\ver.txt")
-        result = myString(0)
+        VerLines = File.ReadAllLines(Application.StartupPath & "\ver.txt")
+        ServerVer = VerLines(0)
 
-        Dim Tver As String
+        Dim ToolVer As String
 
-        Tver = File.ReadAllText(Application.StartupPath & "\ToolVer.txt")
-        My.Computer.Clipboard.SetText(Tver)
-        Label1.Text = Tver
-        Label2.Text = result
-        If result <> Tver Then
+        ToolVer = File.ReadAllText(Application.StartupPath & "\ToolVer.txt")
+        My.Computer.Clipboard.SetText(ToolVer)
+        Label1.Text = ToolVer
+        Label2.Text = ServerVer
+        If ServerVer <> ToolVer Then
             My.Computer.Network.DownloadFile(My.Settings.UpdateFolder & "toolchangelog.txt", Application.StartupPath & "\toolchangelog.txt")
-            Dim TCL As String
-            TCL = File.ReadAllText(Application.StartupPath & "\toolchangelog.txt")
-            TCL = TCL.Replace("(crlf)", vbNewLine)
-            MsgBox(TCL.Replace("(crlf)", vbNewLine), vbSystemModal, "需要更新")
-            TextBox1.Text = TCL
+            Dim ChangeLog As String
+            ChangeLog = File.ReadAllText(Application.StartupPath & "\toolchangelog.txt")
+            ChangeLog = ChangeLog.Replace("(crlf)", vbNewLine)
+            MsgBox(ChangeLog, vbSystemModal, "需要更新")
+            TextBox1.Text = ChangeLog
             File.Delete(Application.StartupPath & "\toolchangelog.txt")
             If File.Exists(Application.StartupPath & "\ToolUpdate.zip") Then
                 File.Delete(Application.StartupPath & "\ToolUpdate.zip")
@@ -65,13 +65,13 @@ Public Class Form1
         Invoke(Sub() Label4.Text = "100 %")
         '开始解压文件===============================================================================================
         File.Copy(Application.StartupPath & "\Bin\WinRAR.exe", Application.StartupPath & "\WinRAR.exe", True)
-        Dim WFES As New Process
-        WFES.StartInfo.FileName = Application.StartupPath & "\WinRAR.exe"
-        WFES.StartInfo.Arguments = "x """ & Application.StartupPath & "\ToolUpdate.zip"" """ & Application.StartupPath & "\ToolUpdate\\"""
-        WFES.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-        WFES.Start()
-        WFES.WaitForExit()
-        If WFES.ExitCode <> 0 Then
+        Dim Unpack As New Process
+        Unpack.StartInfo.FileName = Application.StartupPath & "\WinRAR.exe"
+        Unpack.StartInfo.Arguments = "x """ & Application.StartupPath & "\ToolUpdate.zip"" """ & Application.StartupPath & "\ToolUpdate\\"""
+        Unpack.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+        Unpack.Start()
+        Unpack.WaitForExit()
+        If Unpack.ExitCode <> 0 Then
             Invoke(Sub() MsgBox(Application.StartupPath & "\ToolUpdate.zip", vbSystemModal Or vbCritical, "解压失败，已中止更新"))
             End
         End If
