@@ -1337,10 +1337,10 @@ namespace Yuzu_Install_Tool
 			catch (System.Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				MsgS msgS2 = new MsgS();
-				msgS2.Label1.Text = "无法连接至服务器";
-				msgS2.Text = " ";
-				msgS2.ShowDialog();
+				MsgS msgS = new MsgS();
+				msgS.Label1.Text = "无法连接至服务器";
+				msgS.Text = " ";
+				msgS.ShowDialog();
 				ProjectData.ClearProjectError();
 			}
 		}
