@@ -1,4 +1,5 @@
 using System.Collections.Generic;
+using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using Xunit;
@@ -55,23 +56,31 @@ namespace InstallTool.Tests
             Assert.Equal(new[] { "选择的文件有误" }, said);
         }
 
-        [Fact]
-        public void APackageThatFailsToUnpackIsReportedAndTheBuildStaysRegistered()
+        private string Registry => Path.Combine(Home, ".mono", "registry", "CurrentUser", "software", "yuzutool");
+
+        // Runs the tool from the start command and upgrades 3010 from the package through its windows.
+        private Process Upgrade(string package)
         {
-            var package = Path.Combine(Work, "Windows-Yuzu-EA-3012.7z");
-            File.WriteAllText(package, "not an archive");
             var tool = Start("Yuzu Tool.exe");
             Click("管理已安装的版本");
             Click("导入(Beta)", 15, 100);
             Click("选择升级包");
             Type(package);
             Click("心已");
+            return tool;
+        }
+
+        [Fact]
+        public void APackageThatFailsToUnpackIsReportedAndTheBuildStaysRegistered()
+        {
+            var package = Path.Combine(Work, "Windows-Yuzu-EA-3012.7z");
+            File.WriteAllText(package, "not an archive");
+            var tool = Upgrade(package);
             Click("解压失败，已中止更新");
             Click("OK");
 
-            var registry = Path.Combine(Home, ".mono", "registry", "CurrentUser", "software", "yuzutool");
-            Assert.True(Directory.Exists(Path.Combine(registry, "3010")));
-            Assert.False(Directory.Exists(Path.Combine(registry, "3012")));
+            Assert.True(Directory.Exists(Path.Combine(Registry, "3010")));
+            Assert.False(Directory.Exists(Path.Combine(Registry, "3012")));
             Assert.False(tool.HasExited);
         }
 
@@ -80,12 +89,7 @@ namespace InstallTool.Tests
         {
             File.WriteAllText(Path.Combine(Folder("3010"), "version.txt"), "old");
             var package = Package(Work, "3012");
-            var tool = Start("Yuzu Tool.exe");
-            Click("管理已安装的版本");
-            Click("导入(Beta)", 15, 100);
-            Click("选择升级包");
-            Type(package);
-            Click("心已");
+            var tool = Upgrade(package);
             Click("OK");
             Assert.True(tool.WaitForExit(30000));
             WaitFor(() => Run("pgrep", "-f \"Yuzu Tool.exe\"", check: false).Length > 0);
@@ -93,9 +97,8 @@ namespace InstallTool.Tests
             Assert.Equal("3012", File.ReadAllText(Path.Combine(Folder("3010"), "version.txt")));
             Assert.Equal(new[] { "plugin-3012.dll" }, Directory.GetFiles(Path.Combine(Folder("3010"), "plugins")).Select(Path.GetFileName));
             Assert.True(File.Exists(Path.Combine(Folder("3010"), "user", "keys", "old.keys")));
-            var registry = Path.Combine(Home, ".mono", "registry", "CurrentUser", "software", "yuzutool");
-            Assert.False(Directory.Exists(Path.Combine(registry, "3010")));
-            Assert.Contains(Folder("3010"), File.ReadAllText(Path.Combine(registry, "3012", "values.xml")));
+            Assert.False(Directory.Exists(Path.Combine(Registry, "3010")));
+            Assert.Contains(Folder("3010"), File.ReadAllText(Path.Combine(Registry, "3012", "values.xml")));
         }
     }
 }
